@@ -1,0 +1,86 @@
+Imports System.Reflection
+Imports System.Threading
+
+' Starts the program once through its own entry point, on a thread of its own as a user's start
+' would, and runs each test's steps on that thread. Modal dialogs are answered from Answers:
+' a DialogResult clicks that button, a String is typed into a file or input box and accepted.
+Public Class AppFixture
+    Implements IDisposable
+
+    Public Main As Main
+    Public ReadOnly Answers As New Queue(Of Object)
+    Public ReadOnly Dialogs As New List(Of String)
+    Public ReadOnly AppDir As String = Path.GetDirectoryName(GetType(Main).Assembly.Location)
+    Public ReadOnly ExplorerLog As String = Path.GetTempFileName()
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("EXPLORER_LOG", ExplorerLog)
+        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDir, "../../../../../stubs")) & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim ready As New ManualResetEvent(False)
+        Dim ui As New Thread(
+            Sub()
+                Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub() Answer(ready)
+                timer.Start()
+                GetType(Main).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+            End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        If Not ready.WaitOne(60000) Then Throw New TimeoutException("Main did not open")
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    Public Sub Run(a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    ' The lines that the explorer stand-in has recorded since the last call.
+    Public Function Opened() As List(Of String)
+        Thread.Sleep(1500)
+        Dim lines = File.ReadAllLines(ExplorerLog).ToList()
+        File.WriteAllText(ExplorerLog, "")
+        Return lines
+    End Function
+
+    Private Sub Answer(ready As ManualResetEvent)
+        Dim forms = Application.OpenForms.Cast(Of Form)().ToList()
+        If Main Is Nothing Then
+            Main = forms.OfType(Of Main)().FirstOrDefault(Function(m) m.ItemList.Items.Count = 38)
+            If Main IsNot Nothing Then ready.Set()
+            Return
+        End If
+        Dim dialog = forms.LastOrDefault(Function(f) f.Modal AndAlso f IsNot Main)
+        If dialog Is Nothing OrElse Answers.Count = 0 Then Return
+        Dim reply = Answers.Dequeue()
+        Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If text IsNot Nothing Then
+            Dialogs.Add(CStr(text.GetValue(dialog)))
+            dialog.GetType().GetMethod(reply.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(dialog, {Nothing, EventArgs.Empty})
+        ElseIf TypeOf reply Is String Then
+            Dialogs.Add(dialog.Text)
+            Dim boxes = All(dialog).Where(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
+            boxes.First().Text = CStr(reply)
+            CType(If(dialog.AcceptButton, All(dialog).OfType(Of Button)().First()), IButtonControl).PerformClick()
+        Else
+            Dialogs.Add(dialog.Text)
+            dialog.DialogResult = CType(reply, DialogResult)
+        End If
+    End Sub
+
+    Private Shared Function All(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(ExplorerLog)
+    End Sub
+End Class
+
+<CollectionDefinition("App")>
+Public Class AppCollection
+    Implements ICollectionFixture(Of AppFixture)
+End Class

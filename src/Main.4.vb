@@ -266,9 +266,9 @@ gone:
         SetEnabled(False)
         pProgress.Visible = True
 
-        ' The list is moved down only while it still sits at -1, so the progress panel does not
+        ' The list is moved down only while it still sits at 64, so the progress panel does not
         ' push it down twice.
-        If MainSplit.Top = -1 Then MainSplit.Top = 51 : MainSplit.Height = MainSplit.Height - 52
+        If MainSplit.Top = 64 Then MainSplit.Top = 115 : MainSplit.Height = MainSplit.Height - 51
 
         Dim dStart = Now
 

@@ -238,7 +238,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub tlv_ColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub tlv_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles ItemList.ColumnClick
 
         If Not Declarer.startPath Like "*Debug" Then On Error Resume Next
 

@@ -38,6 +38,24 @@ Public Class AppFixture
         Main.Invoke(a)
     End Sub
 
+    ' Clicks a control or menu item of the program, on its thread, as a user's click does.
+    Public Sub Click(target As Object, Optional args As EventArgs = Nothing)
+        Run(Sub()
+                If TypeOf target Is ToolStripItem Then
+                    Raise(CType(target, ToolStripItem).Owner, "OnItemClicked", New ToolStripItemClickedEventArgs(CType(target, ToolStripItem)))
+                ElseIf TypeOf target Is LinkLabel Then
+                    Raise(target, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(CType(target, LinkLabel).Links(0)))
+                Else
+                    Raise(target, "OnClick", EventArgs.Empty)
+                End If
+            End Sub)
+    End Sub
+
+    ' Raises one of a control's events through its protected On... method.
+    Public Shared Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
     ' The lines that the explorer stand-in has recorded since the last call.
     Public Function Opened() As List(Of String)
         Thread.Sleep(1500)

@@ -159,6 +159,10 @@ Partial Public Class Main
 
         If Not Declarer.startPath Like "*Debug" Then On Error Resume Next
 
+        ' The language and theme code find the menus in components, where Mono's
+        ' ContextMenuStrip(container) does not put them; Add leaves a menu already there alone.
+        For Each cms In {cmsLangs, cmsHelp, cmsThemes, cmsLeft, cmsRight} : components.Add(cms) : Next
+
         ' The theme is set before LoadLangText, which colours the language menu from it.
         SetTheme()
 

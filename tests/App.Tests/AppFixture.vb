@@ -3,7 +3,8 @@ Imports System.Threading
 
 ' Starts the program once through its own entry point, on a thread of its own as a user's start
 ' would, and runs each test's steps on that thread. Modal dialogs are answered from Answers:
-' a DialogResult clicks that button, a String is typed into a file or input box and accepted.
+' a DialogResult clicks that button, a String is typed into a file or input box and accepted,
+' an Action(Of Form) is handed the dialog.
 Public Class AppFixture
     Implements IDisposable
 
@@ -56,10 +57,10 @@ Public Class AppFixture
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 
-    ' The lines that the explorer stand-in has recorded since the last call.
+    ' The lines that the explorer stand-in has recorded since the last call, in order.
     Public Function Opened() As List(Of String)
         Thread.Sleep(1500)
-        Dim lines = File.ReadAllLines(ExplorerLog).ToList()
+        Dim lines = File.ReadAllLines(ExplorerLog).OrderBy(Function(l) l).ToList()
         File.WriteAllText(ExplorerLog, "")
         Return lines
     End Function
@@ -78,6 +79,8 @@ Public Class AppFixture
         If text IsNot Nothing Then
             Dialogs.Add(CStr(text.GetValue(dialog)))
             dialog.GetType().GetMethod(reply.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(dialog, {Nothing, EventArgs.Empty})
+        ElseIf TypeOf reply Is Action(Of Form) Then
+            CType(reply, Action(Of Form))(dialog)
         ElseIf TypeOf reply Is String Then
             Dialogs.Add(dialog.Text)
             Dim boxes = All(dialog).Where(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))

@@ -13,6 +13,14 @@ Namespace My
             End Get
         End Property
 
+        'Mono's settings provider saves a user setting that still holds its default as an empty
+        'value, so each is set to itself first.
+        Public Overrides Sub Save()
+            lang = lang
+            theme = theme
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("en")>
         Public Property lang() As String
             Get

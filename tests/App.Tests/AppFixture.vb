@@ -9,6 +9,8 @@ Public Class AppFixture
     Implements IDisposable
 
     Public Main As Main
+    ' What Main showed once it had opened: the groups, the rows, then the headers and banner.
+    Public AtStart As List(Of String())
     Public ReadOnly Answers As New Queue(Of Object)
     Public ReadOnly Dialogs As New List(Of String)
     Public ReadOnly AppDir As String = Path.GetDirectoryName(GetType(Main).Assembly.Location)
@@ -69,7 +71,11 @@ Public Class AppFixture
         Dim forms = Application.OpenForms.Cast(Of Form)().ToList()
         If Main Is Nothing Then
             Main = forms.OfType(Of Main)().FirstOrDefault(Function(m) m.ItemList.Items.Count = 38)
-            If Main IsNot Nothing Then ready.Set()
+            If Main Is Nothing Then Return
+            AtStart = Main.FileTree.Nodes.Cast(Of TreeNode)().Select(Function(n) {n.Name, n.Text, n.Checked.ToString()}).Concat(
+                Main.ItemList.Items.Cast(Of ListViewItem)().Select(Function(i) {DirectCast(i.Tag, Dictionary(Of String, String))("type.lang"), i.Text, DirectCast(i.Tag, Dictionary(Of String, String))("item.lang"), i.SubItems(1).Text, i.SubItems(2).Text, i.SubItems(3).Text})).Concat(
+                {Main.ItemList.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text).Concat({Main.lVer.Text, Main.pBanner.BackColor.Name}).ToArray()}).ToList()
+            ready.Set()
             Return
         End If
         Dim dialog = forms.LastOrDefault(Function(f) f.Modal AndAlso f IsNot Main)

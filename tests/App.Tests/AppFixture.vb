@@ -42,7 +42,7 @@ Public Class AppFixture
     End Sub
 
     ' Clicks a control or menu item of the program, on its thread, as a user's click does.
-    Public Sub Click(target As Object, Optional args As EventArgs = Nothing)
+    Public Sub Click(target As Object)
         Run(Sub()
                 If TypeOf target Is ToolStripItem Then
                     Raise(CType(target, ToolStripItem).Owner, "OnItemClicked", New ToolStripItemClickedEventArgs(CType(target, ToolStripItem)))

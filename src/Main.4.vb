@@ -278,7 +278,7 @@ gone:
             Dim dDeclaration = DirectCast(lvi.Tag, Dictionary(Of String, String))
             Dim regValues = dDeclaration("reg_values").Split("*")
 
-            Dim regValue As String()
+            Dim regValue As String(), differs = False
             For Each regs In regValues
                 regValue = regs.Split("|")
                 ' An empty original means the value did not exist before, so it is deleted rather
@@ -295,14 +295,15 @@ gone:
                     Registry.SetValue(regValue(0), regValue(1), regValue(3), IIf(regValue(4) = "SZ", RegistryValueKind.String, RegistryValueKind.DWord))
                 End If
                 ' When target and original differ the item is shown as not applied after
-                ' restoring, and its remaining fields are skipped.
+                ' restoring, once all its fields are restored.
                 If regValue(2) <> regValue(3) Then
                     lvi.SubItems(2).Text = Nosa("no")
                     dDeclaration("current.lang") = "no"
                     lvi.SubItems(2).ForeColor = Color.FromArgb(243, 82, 37)
-                    GoTo gone
+                    differs = True
                 End If
             Next
+            If differs Then GoTo gone
 
             lvi.SubItems(2).Text = Nosa("yes")
             dDeclaration("current.lang") = "yes"

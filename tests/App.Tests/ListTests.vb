@@ -107,7 +107,9 @@ Public Class ListTests
         Registry.SetValue(Desktop, "AutoEndTasks", "1")
         Registry.SetValue(Crash, "AutoReboot", 0, RegistryValueKind.DWord)
         Registry.SetValue(Memory, "ClearPageFileAtShutdown", 1, RegistryValueKind.DWord)
-        Tick("op.stability.frozen", "op.stability.bsod", "op.start_shut.page")
+        Registry.SetValue(Desktop, "WaitToKillAppTimeout", "4000")
+        Registry.SetValue(Desktop, "HungAppTimeout", "4000")
+        Tick("op.stability.frozen", "op.stability.bsod", "op.start_shut.page", "op.start_shut.hung")
         fx.Answers.Enqueue(DialogResult.No)
         fx.Click(m.tsmiRestore)
         Assert.Equal("1", Registry.GetValue(Desktop, "AutoEndTasks", ""))
@@ -120,10 +122,12 @@ Public Class ListTests
         Assert.Equal("", Registry.GetValue(Desktop, "AutoEndTasks", ""))
         Assert.Equal(1, Registry.GetValue(Crash, "AutoReboot", ""))
         Assert.Equal(0, Registry.GetValue(Memory, "ClearPageFileAtShutdown", ""))
+        Assert.Equal("|", Registry.GetValue(Desktop, "WaitToKillAppTimeout", "") & "|" & Registry.GetValue(Desktop, "HungAppTimeout", ""))
         Assert.Equal("No|True|True", State("op.stability.frozen"))
         Assert.Equal("No|True|True", State("op.stability.bsod"))
         Assert.Equal("Yes|False|False", State("op.start_shut.page"))
-        Assert.StartsWith("Restored 3 items - time spent: ", fx.Run(Function() m.lSum.Text))
+        Assert.Equal("No|True|True", State("op.start_shut.hung"))
+        Assert.StartsWith("Restored 4 items - time spent: ", fx.Run(Function() m.lSum.Text))
     End Sub
 
     <Fact>

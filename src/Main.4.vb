@@ -120,12 +120,16 @@ gone:
                 Dim regValues = dDeclaration("reg_values").Split("*")
 
                 Dim regValue As String()
+                Err.Clear()
                 For Each regs In regValues
                     regValue = regs.Split("|")
                     ' For DWord values the text in the target field is converted to an integer by
                     ' the registry API, so it must be a plain decimal number.
                     Registry.SetValue(regValue(0), regValue(1), regValue(2), IIf(regValue(4) = "SZ", RegistryValueKind.String, RegistryValueKind.DWord))
                 Next
+                ' A write that failed, e.g. a machine-wide value without administrator rights, leaves
+                ' the item ticked and not applied.
+                If Err.Number <> 0 Then Continue For
 
                 lvi.SubItems(2).Text = Nosa("yes")
                 dDeclaration("current.lang") = "yes"
@@ -287,9 +291,11 @@ gone:
                     If regValue(0) Like "HKEY_CURRENT_USER*" Then
                         Dim regSk = Registry.CurrentUser.OpenSubKey(regValue(0).Replace("HKEY_CURRENT_USER\", ""), True)
                         regSk.DeleteValue(regValue(1))
+                        regSk.Close()
                     ElseIf regValue(0) Like "HKEY_LOCAL_MACHINE*" Then
                         Dim regSk = Registry.LocalMachine.OpenSubKey(regValue(0).Replace("HKEY_LOCAL_MACHINE\", ""), True)
                         regSk.DeleteValue(regValue(1))
+                        regSk.Close()
                     End If
                 Else
                     Registry.SetValue(regValue(0), regValue(1), regValue(3), IIf(regValue(4) = "SZ", RegistryValueKind.String, RegistryValueKind.DWord))

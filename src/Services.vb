@@ -81,6 +81,8 @@ Module Services
             End If
         Catch ex As Exception
             If Not bground Then MsgBox(errStr, 48, Nothing)
+        Finally
+            wc.Dispose()
         End Try
     End Sub
     Sub ReloadInterfacesWithLang()
@@ -116,7 +118,7 @@ Module Services
     End Function
     Sub OutputResources()
         ' Unlike the other helpers, every error here is skipped in all builds, so Kill on a
-        ' missing file just continues.
+        ' missing file just continues; a failed write is reported at the end.
         On Error Resume Next
         Dim _fileName As String = String.Empty
         Dim sD As SaveFileDialog = New SaveFileDialog
@@ -138,6 +140,9 @@ Module Services
                     MsgBox(Nosa("in_use1") & vbCrLf & newF, MsgBoxStyle.Information)
                     _fileName = newF
                 End If
+                ' Kill on a file that is not there leaves an error; only errors of the writing below
+                ' count.
+                Err.Clear()
                 If Right(_fileName, 4).ToLower = ".xls" OrElse Right(_fileName, 5).ToLower = ".xlsx" Then
                     excelApp = CreateObject("Excel.Application", "")
                     If excelApp Is Nothing Then
@@ -198,8 +203,9 @@ Module Services
                     End If
                     Dim ts As String = String.Empty
                     For row = 0 To fixed
-                        ' Fields are quoted only when the separator is a comma.
-                        ts &= IIf(seps = ",", Chr(34) & Main.ItemList.Columns(row).Text.Trim & Chr(34), Main.ItemList.Columns(row).Text.Trim) & seps
+                        ' Fields are quoted only when the separator is a comma, with their own quotes
+                        ' doubled.
+                        ts &= IIf(seps = ",", Chr(34) & Main.ItemList.Columns(row).Text.Trim.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34), Main.ItemList.Columns(row).Text.Trim) & seps
                     Next
                     ' Removes the trailing separator left by the loop.
                     ts = ts.Substring(0, ts.Length - seps.Length)
@@ -207,13 +213,16 @@ Module Services
                     For Each item As ListViewItem In Main.ItemList.Items
                         ts = String.Empty
                         For rowSeries = 0 To fixed
-                            ts &= IIf(seps = ",", Chr(34) & item.SubItems(rowSeries).Text & Chr(34), item.SubItems(rowSeries).Text) & seps
+                            ts &= IIf(seps = ",", Chr(34) & item.SubItems(rowSeries).Text.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34), item.SubItems(rowSeries).Text) & seps
                         Next
                         ts = ts.Substring(0, ts.Length - seps.Length)
                         fs.WriteLine(ts)
                     Next
                     fs.Close()
                 End If
+                ' A file that could not be written, e.g. in a locked folder, is reported instead of
+                ' offered for viewing.
+                If Err.Number <> 0 Then MsgBox(Nosa("cannot_save") & vbCrLf & _fileName, MsgBoxStyle.Exclamation) : Exit Sub
                 If MsgBox(Nosa("view_res"), MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then _
                     TFile.ExecFileFolder(_fileName)
         End Select

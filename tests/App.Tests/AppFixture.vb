@@ -67,6 +67,18 @@ Public Class AppFixture
         Return lines
     End Function
 
+    ' Runs a step while a folder is locked (chattr +i), so that nothing in it can be created, as
+    ' in a folder that the user may not write.
+    Public Shared Sub Locked(folder As String, stepToRun As Action)
+        Directory.CreateDirectory(folder)
+        Diagnostics.Process.Start("chattr", "+i " & folder).WaitForExit()
+        Try
+            stepToRun()
+        Finally
+            Diagnostics.Process.Start("chattr", "-i " & folder).WaitForExit()
+        End Try
+    End Sub
+
     Private Sub Answer(ready As ManualResetEvent)
         Dim forms = Application.OpenForms.Cast(Of Form)().ToList()
         If Main Is Nothing Then

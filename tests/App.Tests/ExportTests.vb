@@ -35,6 +35,15 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub A_file_that_cannot_be_written_is_reported_and_not_offered_for_viewing()
+        fx.Answers.Enqueue(Path.Combine(folder, "list.txt"))
+        fx.Answers.Enqueue(DialogResult.OK)
+        AppFixture.Locked(folder, Sub() fx.Click(fx.Main.llExport))
+        Assert.Empty(fx.Answers)
+        Assert.Equal("The list could not be saved to the file:" & vbCrLf & Path.Combine(folder, "list.txt"), fx.Dialogs.Last())
+    End Sub
+
+    <Fact>
     Public Sub A_csv_file_quotes_every_field()
         Assert.Equal(Expected(",", """"), Export("list.csv", DialogResult.No))
     End Sub

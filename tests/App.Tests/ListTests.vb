@@ -87,18 +87,21 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub Optimize_writes_SZ_as_text_and_DWORD_as_a_number_only_for_items_that_Analyse_marked_No()
-        Tick("op.stability.frozen", "op.stability.bsod")
+    Public Sub Optimize_writes_SZ_as_text_and_DWORD_as_a_number_only_for_items_that_Analyse_marked_No_and_that_it_could_write()
+        Registry.LocalMachine.DeleteSubKeyTree("System\CurrentControlSet\Control\SecurePipeServers", False)
+        Tick("op.stability.frozen", "op.stability.bsod", "op.stability.remote")
         fx.Click(m.bAnalyse)
         Tick("op.system.page")
         fx.Answers.Enqueue(DialogResult.OK)
-        fx.Click(m.bOptimize)
+        ' Mono keeps HKEY_LOCAL_MACHINE here; the remote item's key cannot be made in a locked folder.
+        AppFixture.Locked("/etc/mono/registry/LocalMachine/system/currentcontrolset/control", Sub() fx.Click(m.bOptimize))
         Assert.Equal("Restart the computer for the changes to take effect.", fx.Dialogs.Last())
         Assert.Equal("1|String", Registry.GetValue(Desktop, "AutoEndTasks", "") & "|" & Registry.CurrentUser.OpenSubKey("Control Panel\Desktop").GetValueKind("AutoEndTasks").ToString())
         Assert.Equal("0|DWord", Registry.GetValue(Crash, "AutoReboot", "").ToString() & "|" & Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\CrashControl").GetValueKind("AutoReboot").ToString())
         Assert.Equal("", Registry.GetValue(Memory, "DisablePagingExecutive", ""))
         Assert.Equal("Yes|False|False", State("op.stability.frozen"))
         Assert.Equal("Waiting|False|False", State("op.system.page"))
+        Assert.Equal("No|True|True", State("op.stability.remote"))
         Assert.StartsWith("Optimized 2 issues - time spent: ", fx.Run(Function() m.lSum.Text))
     End Sub
 

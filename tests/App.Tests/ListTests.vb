@@ -89,6 +89,7 @@ Public Class ListTests
     <Fact>
     Public Sub Optimize_writes_SZ_as_text_and_DWORD_as_a_number_only_for_items_that_Analyse_marked_No_and_that_it_could_write()
         Registry.LocalMachine.DeleteSubKeyTree("System\CurrentControlSet\Control\SecurePipeServers", False)
+        Registry.LocalMachine.CreateSubKey("System\CurrentControlSet\Control\CrashControl").Close()
         Tick("op.stability.frozen", "op.stability.bsod", "op.stability.remote")
         fx.Click(m.bAnalyse)
         Tick("op.system.page")

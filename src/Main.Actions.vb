@@ -5,7 +5,7 @@ Imports TSSFL.Tools
 Partial Public Class Main
     Inherits Form
 
-    Sub tv_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles FileTree.AfterSelect
+    Sub tv_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles GroupTree.AfterSelect
         ' Errors are swallowed unless startPath ends in "Debug", so failures only surface when run
         ' from a Debug folder.
         If Not startPath Like "*Debug" Then On Error Resume Next
@@ -163,11 +163,11 @@ gone:
             Case "llAll"
                 ' Only top-level nodes are set; each change raises AfterCheck, which syncs the
                 ' matching list rows.
-                For Each tnP As TreeNode In FileTree.Nodes : tnP.Checked = True : Next
+                For Each tnP As TreeNode In GroupTree.Nodes : tnP.Checked = True : Next
             Case "llNone"
-                For Each tnP As TreeNode In FileTree.Nodes : tnP.Checked = False : Next
+                For Each tnP As TreeNode In GroupTree.Nodes : tnP.Checked = False : Next
             Case "llRecom"
-                For Each tnP As TreeNode In FileTree.Nodes : tnP.Checked = True : Next
+                For Each tnP As TreeNode In GroupTree.Nodes : tnP.Checked = True : Next
         End Select
     End Sub
 
@@ -188,7 +188,7 @@ gone:
         End Select
     End Sub
 
-    Private Sub tv_AfterCheck(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles FileTree.AfterCheck
+    Private Sub tv_AfterCheck(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles GroupTree.AfterCheck
         If Not startPath Like "*Debug" Then On Error Resume Next
         ItemList.BeginUpdate()
         Dim lviScroll As ListViewItem

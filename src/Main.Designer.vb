@@ -99,7 +99,7 @@ Partial Class Main
     Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lDonate As System.Windows.Forms.Label
     Friend WithEvents lWinExt As System.Windows.Forms.Label
-    Friend WithEvents FileTree As System.Windows.Forms.TreeView
+    Friend WithEvents GroupTree As System.Windows.Forms.TreeView
     Friend WithEvents bRestore As System.Windows.Forms.Button
     Friend WithEvents IconList As System.Windows.Forms.ImageList
     Friend WithEvents tsmiRestore As System.Windows.Forms.ToolStripMenuItem

@@ -18,20 +18,20 @@ Partial Public Class Main
             On Error Resume Next
         End If
 
-        ' Later code reaches each group as FileTree.Nodes(0) to Nodes(5), so these six must keep
+        ' Later code reaches each group as GroupTree.Nodes(0) to Nodes(5), so these six must keep
         ' this order. The node Name holds the untranslated key and the Text holds its Nosa
         ' translation; the image index equals the group's position.
-        FileTree.Nodes.Add("op.start_shut", Nosa("op.start_shut"), 0, 0)
-        FileTree.Nodes.Add("op.stability", Nosa("op.stability"), 1, 1)
-        FileTree.Nodes.Add("op.system", Nosa("op.system"), 2, 2)
-        FileTree.Nodes.Add("op.ui", Nosa("op.ui"), 3, 3)
-        FileTree.Nodes.Add("op.network", Nosa("op.network"), 4, 4)
-        FileTree.Nodes.Add("op.ssd", Nosa("op.ssd"), 5, 5)
+        GroupTree.Nodes.Add("op.start_shut", Nosa("op.start_shut"), 0, 0)
+        GroupTree.Nodes.Add("op.stability", Nosa("op.stability"), 1, 1)
+        GroupTree.Nodes.Add("op.system", Nosa("op.system"), 2, 2)
+        GroupTree.Nodes.Add("op.ui", Nosa("op.ui"), 3, 3)
+        GroupTree.Nodes.Add("op.network", Nosa("op.network"), 4, 4)
+        GroupTree.Nodes.Add("op.ssd", Nosa("op.ssd"), 5, 5)
 
 #Region "Start Shutdown Settings"
         ' Each item shows its group's translated name and uses the same image index as its group
         ' node, so both numbers must change together if a group moves.
-        Dim ItemOne As ListViewItem = ItemList.Items.Add(Nosa(FileTree.Nodes(0).Name), 0)
+        Dim ItemOne As ListViewItem = ItemList.Items.Add(Nosa(GroupTree.Nodes(0).Name), 0)
         ' With this False, each sub-item keeps its own colours and font instead of copying the
         ' item's, so one column can be styled alone.
         ItemOne.UseItemStyleForSubItems = False
@@ -46,7 +46,7 @@ Partial Public Class Main
         ' column above.
         Dim D1 As New Dictionary(Of String, String)
         ' This stores the node Name, such as "op.start_shut", not its translated Text.
-        D1.Add("type.lang", FileTree.Nodes(0).Name)
+        D1.Add("type.lang", GroupTree.Nodes(0).Name)
         D1.Add("item.lang", "op.start_shut.hung")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -59,7 +59,7 @@ Partial Public Class Main
 
         ' ItemOne is reused for every row. Each Items.Add returns a new item, so earlier rows keep
         ' their own Tag.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(0).Name), 0)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(0).Name), 0)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.start_shut.sector"))
         ItemOne.SubItems.Add(Nosa("waiting"))
@@ -69,7 +69,7 @@ Partial Public Class Main
         ' one Tag, and the first repeated Add of "type.lang" would throw ArgumentException, which
         ' outside debug runs is skipped and the item keeps the old dictionary.
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(0).Name)
+        D1.Add("type.lang", GroupTree.Nodes(0).Name)
         D1.Add("item.lang", "op.start_shut.sector")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -79,14 +79,14 @@ Partial Public Class Main
         ItemOne.Tag = D1
 
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(0).Name), 0)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(0).Name), 0)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.start_shut.page"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(0).Name)
+        D1.Add("type.lang", GroupTree.Nodes(0).Name)
         D1.Add("item.lang", "op.start_shut.page")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -97,42 +97,42 @@ Partial Public Class Main
 
 #Region "Stability Settings"
         ' Stability items use index 1, both for Nodes(1) and for the image.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(1).Name), 1)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(1).Name), 1)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.stability.bsod"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(1).Name)
+        D1.Add("type.lang", GroupTree.Nodes(1).Name)
         D1.Add("item.lang", "op.stability.bsod")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\CrashControl|AutoReboot|0|1|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(1).Name), 1)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(1).Name), 1)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.stability.remote"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(1).Name)
+        D1.Add("type.lang", GroupTree.Nodes(1).Name)
         D1.Add("item.lang", "op.stability.remote")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\SecurePipeServers\winreg|RemoteRegAccess|0||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(1).Name), 1)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(1).Name), 1)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.stability.separate"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(1).Name)
+        D1.Add("type.lang", GroupTree.Nodes(1).Name)
         D1.Add("item.lang", "op.stability.separate")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -140,28 +140,28 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced|SeparateProcess|1|0|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(1).Name), 1)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(1).Name), 1)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.stability.restart"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(1).Name)
+        D1.Add("type.lang", GroupTree.Nodes(1).Name)
         D1.Add("item.lang", "op.stability.restart")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows NT\CurrentVersion\Winlogon|AutoRestartShell|1|1|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(1).Name), 1)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(1).Name), 1)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.stability.processes"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(1).Name)
+        D1.Add("type.lang", GroupTree.Nodes(1).Name)
         D1.Add("item.lang", "op.stability.processes")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -170,14 +170,14 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer|DesktopProcess|1||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(1).Name), 1)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(1).Name), 1)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.stability.frozen"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(1).Name)
+        D1.Add("type.lang", GroupTree.Nodes(1).Name)
         D1.Add("item.lang", "op.stability.frozen")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -189,28 +189,28 @@ Partial Public Class Main
 
 #Region "System Settings"
         ' System items use index 2.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.page"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.page")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\Session Manager\Memory Management|DisablePagingExecutive|1|0|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.processor"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.processor")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -219,28 +219,28 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\PriorityControl|Win32PrioritySeparation|38|2|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.autoplay"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.autoplay")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer|NoDriveTypeAutoRun|221||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.io"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.io")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -249,14 +249,14 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer|NoLowDiskSpaceChecks|1||DWORD" & "*" & "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\Session Manager|AutoChkTimeOut|5|8|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.memory"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.memory")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -265,28 +265,28 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\Session Manager\Memory Management|IoPageLockLimit|134217728||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.debug"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.debug")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows NT\CurrentVersion\AeDebug|Auto|0||SZ")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(2).Name), 2)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(2).Name), 2)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.system.error"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(2).Name)
+        D1.Add("type.lang", GroupTree.Nodes(2).Name)
         D1.Add("item.lang", "op.system.error")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -298,28 +298,28 @@ Partial Public Class Main
 
 #Region "UI Settings"
         ' Interface items use index 3.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.list"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.list")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer|NoSimpleNetIDList|1||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.taskbar"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.taskbar")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -328,42 +328,42 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_CURRENT_USER\Control Panel\Mouse|MouseHoverTime|100|400|SZ")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.snap"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.snap")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced|ExtendedUIHoverTime|0||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.menu"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.menu")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Control Panel\Desktop|MenuShowDelay|0|400|SZ")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.icon"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.icon")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -371,14 +371,14 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Explorer|Max Cached Icons|2000||SZ")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.fore"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.fore")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -386,56 +386,56 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_CURRENT_USER\Control Panel\Desktop|ForegroundLockTimeout|0|200000|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.peek"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.peek")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced|DesktopLivePreviewHoverTime|0||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.win"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.win")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Control Panel\Desktop\WindowMetrics|MinAnimate|0|1|SZ")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.rect"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.rect")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced|ListviewAlphaSelect|0|1|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(3).Name), 3)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(3).Name), 3)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ui.start"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(3).Name)
+        D1.Add("type.lang", GroupTree.Nodes(3).Name)
         D1.Add("item.lang", "op.ui.start")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -445,28 +445,28 @@ Partial Public Class Main
 
 #Region "Network Settings"
         ' Network items use index 4.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.lan"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.lan")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced|NoNetCrawling|1||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.dns"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.dns")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -479,14 +479,14 @@ Partial Public Class Main
                 "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Services\Dnscache\Parameters|NetFailureCacheTime|0||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.card"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.card")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -494,14 +494,14 @@ Partial Public Class Main
         ItemOne.Tag = D1
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.forward"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.forward")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -509,14 +509,14 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\Tcpip\Parameters|TcpMaxDupAcks|2||DWORD" & "*" & "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\Tcpip\Parameters|SackOpts|1||DWORD" & "*" & "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\Tcpip\Parameters|Tcp1323Opts|1||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.set"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.set")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -524,42 +524,42 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\LanmanWorkstation\Parameters|MaxCmds|30||DWORD" & "*" & "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\LanmanWorkstation\Parameters|MaxThreads|30||DWORD" & "*" & "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\LanmanWorkstation\Parameters|MaxCollectionCount|32||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.name"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.name")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\Tcpip\Parameters|NameSrvQueryTimeout|3000||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.tcp"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.tcp")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Services\Tcpip\Parameters|EnablePMTUBHDetect|1||DWORD" & "*" & "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Services\Tcpip\Parameters|EnablePMTUDiscovery|1||DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(4).Name), 4)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.network.ttl"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(4).Name)
+        D1.Add("type.lang", GroupTree.Nodes(4).Name)
         D1.Add("item.lang", "op.network.ttl")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -569,14 +569,14 @@ Partial Public Class Main
 
 #Region "SSD Settings"
         ' SSD items use index 5, the last group node.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(5).Name), 5)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(5).Name), 5)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ssd.defrag"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(5).Name)
+        D1.Add("type.lang", GroupTree.Nodes(5).Name)
         D1.Add("item.lang", "op.ssd.defrag")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -584,21 +584,21 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\Software\Microsoft\Dfrg\BootOptimizeFunction|Enable|N||SZ")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(5).Name), 5)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(5).Name), 5)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ssd.idle"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(5).Name)
+        D1.Add("type.lang", GroupTree.Nodes(5).Name)
         D1.Add("item.lang", "op.ssd.idle")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\OptimalLayout|EnableAutoLayout|0||DWORD")
         ItemOne.Tag = D1
         ' This begins the next item, op.ssd.prefetch; the lines below set up its columns and Tag.
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(5).Name), 5)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(5).Name), 5)
 
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ssd.prefetch"))
@@ -606,7 +606,7 @@ Partial Public Class Main
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(5).Name)
+        D1.Add("type.lang", GroupTree.Nodes(5).Name)
         D1.Add("item.lang", "op.ssd.prefetch")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -614,14 +614,14 @@ Partial Public Class Main
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\Control\Session Manager\Memory Management\PrefetchParameters|EnablePrefetcher|0|3|DWORD")
         ItemOne.Tag = D1
 
-        ItemOne = ItemList.Items.Add(Nosa(FileTree.Nodes(5).Name), 5)
+        ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(5).Name), 5)
         ItemOne.UseItemStyleForSubItems = False
         ItemOne.SubItems.Add(Nosa("op.ssd.del"))
         ItemOne.SubItems.Add(Nosa("waiting"))
         ItemOne.SubItems.Add(Nosa("yes"))
 
         D1 = New Dictionary(Of String, String)
-        D1.Add("type.lang", FileTree.Nodes(5).Name)
+        D1.Add("type.lang", GroupTree.Nodes(5).Name)
         D1.Add("item.lang", "op.ssd.del")
         D1.Add("current.lang", "waiting")
         D1.Add("optimum.lang", "yes")
@@ -632,15 +632,15 @@ Partial Public Class Main
 
 #Region "Check All Sections"
         ' This runs after every item has been added and leaves all six groups checked at start.
-        For Each ItemTN As TreeNode In FileTree.Nodes
+        For Each ItemTN As TreeNode In GroupTree.Nodes
             ItemTN.Checked = True
         Next
 #End Region
 
         ' The first group is selected and the tree takes focus, so the view opens on the start and
         ' shutdown group.
-        FileTree.SelectedNode = FileTree.Nodes(0)
-        FileTree.Select()
+        GroupTree.SelectedNode = GroupTree.Nodes(0)
+        GroupTree.Select()
     End Sub
 #End Region
 End Class

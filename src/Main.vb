@@ -52,7 +52,7 @@ Partial Public Class Main
         Me.llRecom = New System.Windows.Forms.LinkLabel()
         Me.bOptimize = New System.Windows.Forms.Button()
         Me.MainSplit = New System.Windows.Forms.SplitContainer()
-        Me.FileTree = New System.Windows.Forms.TreeView()
+        Me.GroupTree = New System.Windows.Forms.TreeView()
         Me.cmsLeft = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.tsmiAnalyse = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
@@ -516,7 +516,7 @@ Partial Public Class Main
         '
         'MainSplit.Panel1
         '
-        Me.MainSplit.Panel1.Controls.Add(Me.FileTree)
+        Me.MainSplit.Panel1.Controls.Add(Me.GroupTree)
         Me.MainSplit.Panel1MinSize = 150
         '
         'MainSplit.Panel2
@@ -526,27 +526,27 @@ Partial Public Class Main
         Me.MainSplit.SplitterDistance = 150
         Me.MainSplit.TabIndex = 194
         '
-        'FileTree
+        'GroupTree
         '
-        Me.FileTree.AccessibleDescription = ""
-        Me.FileTree.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer))
-        Me.FileTree.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.FileTree.CheckBoxes = True
-        Me.FileTree.ContextMenuStrip = Me.cmsLeft
-        Me.FileTree.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.FileTree.HideSelection = False
-        Me.FileTree.ImageIndex = 0
-        Me.FileTree.ImageList = Me.IconList
-        Me.FileTree.ItemHeight = 21
-        Me.FileTree.Location = New System.Drawing.Point(0, 0)
-        Me.FileTree.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.FileTree.Name = "tv"
-        Me.FileTree.SelectedImageIndex = 0
-        Me.FileTree.ShowLines = False
-        Me.FileTree.ShowNodeToolTips = True
-        Me.FileTree.ShowRootLines = False
-        Me.FileTree.Size = New System.Drawing.Size(148, 397)
-        Me.FileTree.TabIndex = 8002
+        Me.GroupTree.AccessibleDescription = ""
+        Me.GroupTree.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer))
+        Me.GroupTree.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.GroupTree.CheckBoxes = True
+        Me.GroupTree.ContextMenuStrip = Me.cmsLeft
+        Me.GroupTree.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupTree.HideSelection = False
+        Me.GroupTree.ImageIndex = 0
+        Me.GroupTree.ImageList = Me.IconList
+        Me.GroupTree.ItemHeight = 21
+        Me.GroupTree.Location = New System.Drawing.Point(0, 0)
+        Me.GroupTree.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.GroupTree.Name = "tv"
+        Me.GroupTree.SelectedImageIndex = 0
+        Me.GroupTree.ShowLines = False
+        Me.GroupTree.ShowNodeToolTips = True
+        Me.GroupTree.ShowRootLines = False
+        Me.GroupTree.Size = New System.Drawing.Size(148, 397)
+        Me.GroupTree.TabIndex = 8002
         '
         'cmsLeft
         '

@@ -49,7 +49,7 @@ Partial Public Class Main
 
         tsmiAbout.Text = Services.Nosa("about") & "WinExt® System Optimizer"
 
-        For Each tn As TreeNode In FileTree.Nodes
+        For Each tn As TreeNode In GroupTree.Nodes
             tn.Text = Services.Nosa(tn.Name)
         Next
 
@@ -84,7 +84,7 @@ Partial Public Class Main
 
         ' Calls the tree handler with the current node so content tied to the selection is rebuilt
         ' in the new language. SelectedNode may be Nothing here.
-        tv_AfterSelect(FileTree, New TreeViewEventArgs(FileTree.SelectedNode))
+        tv_AfterSelect(GroupTree, New TreeViewEventArgs(GroupTree.SelectedNode))
 
         lWinExt.Text = "# " & Services.Nosa(lWinExt.AccessibleDescription) & " #"
         lDonate.Text = "# " & Services.Nosa(lDonate.AccessibleDescription) & " #"

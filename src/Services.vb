@@ -231,7 +231,7 @@ Module Services
         If Not startPath Like "*Debug" Then On Error Resume Next
         With Main
             .pBottom.Enabled = enabled
-            .FileTree.Enabled = enabled
+            .GroupTree.Enabled = enabled
             .bOptimize.Enabled = enabled
             .llRecom.Enabled = enabled
             .llAll.Enabled = enabled

@@ -84,7 +84,7 @@ Public Class AppFixture
         If Main Is Nothing Then
             Main = forms.OfType(Of Main)().FirstOrDefault(Function(m) m.ItemList.Items.Count = 38)
             If Main Is Nothing Then Return
-            AtStart = Main.FileTree.Nodes.Cast(Of TreeNode)().Select(Function(n) {n.Name, n.Text, n.Checked.ToString()}).Concat(
+            AtStart = Main.GroupTree.Nodes.Cast(Of TreeNode)().Select(Function(n) {n.Name, n.Text, n.Checked.ToString()}).Concat(
                 Main.ItemList.Items.Cast(Of ListViewItem)().Select(Function(i) {DirectCast(i.Tag, Dictionary(Of String, String))("type.lang"), i.Text, DirectCast(i.Tag, Dictionary(Of String, String))("item.lang"), i.SubItems(1).Text, i.SubItems(2).Text, i.SubItems(3).Text})).Concat(
                 {Main.ItemList.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text).Concat({Main.lVer.Text, Main.pBanner.BackColor.Name}).ToArray()}).ToList()
             ready.Set()

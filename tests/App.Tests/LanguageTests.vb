@@ -15,14 +15,14 @@ Public Class LanguageTests
     End Sub
 
     Private Function Texts() As String
-        Return fx.Run(Function() String.Join("|", m.bAnalyse.Text, m.llAll.Text, m.tsmiAnalyse.Text, m.tsmiAbout.Text, m.FileTree.Nodes(0).Text, m.ItemList.Items(0).SubItems(1).Text, m.chItem.Text.Replace(" ▲", "").Replace(" ▼", ""), m.lSum.Text, m.cmsLangs.Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Checked).Text, My.MyProject.Forms.About.Text))
+        Return fx.Run(Function() String.Join("|", m.bAnalyse.Text, m.llAll.Text, m.tsmiAnalyse.Text, m.tsmiAbout.Text, m.GroupTree.Nodes(0).Text, m.ItemList.Items(0).SubItems(1).Text, m.chItem.Text.Replace(" ▲", "").Replace(" ▼", ""), m.lSum.Text, m.cmsLangs.Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Checked).Text, My.MyProject.Forms.About.Text))
     End Function
 
     <Fact>
     Public Sub Choosing_a_language_reloads_every_text_from_its_file_and_saves_it()
         fx.Click(m.llAll)
         fx.Click(m.llNone)
-        fx.Run(Sub() m.FileTree.Nodes(0).Checked = True)
+        fx.Run(Sub() m.GroupTree.Nodes(0).Checked = True)
         fx.Click(m.bAnalyse)
         Dim first = fx.Run(Function() DirectCast(m.ItemList.Items(0).Tag, Dictionary(Of String, String))("item.lang"))
         Dim de = XDocument.Load(Path.Combine(fx.AppDir, "langs", "de.xml")).Root

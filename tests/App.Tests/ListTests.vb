@@ -139,7 +139,7 @@ Public Class ListTests
         Dim ticked = Function() fx.Run(Function() m.ItemList.CheckedItems.Count)
         fx.Click(m.llAll)
         Assert.Equal(38, ticked())
-        fx.Run(Sub() m.FileTree.Nodes("op.network").Checked = False)
+        fx.Run(Sub() m.GroupTree.Nodes("op.network").Checked = False)
         Assert.Equal(30, ticked())
         fx.Click(m.tsmiNone)
         Assert.Equal(0, ticked())
@@ -155,10 +155,10 @@ Public Class ListTests
 
     <Fact>
     Public Sub Selecting_a_group_shows_its_description_and_brings_its_first_item_to_the_top()
-        fx.Run(Sub() m.FileTree.SelectedNode = m.FileTree.Nodes("op.stability"))
+        fx.Run(Sub() m.GroupTree.SelectedNode = m.GroupTree.Nodes("op.stability"))
         Assert.Equal("Makes the system more stable and easier to recover.|True", fx.Run(Function() m.lDescProg.Text & "|" & m.ItemList.TopItem.Selected))
         Assert.Equal(fx.Run(Function() m.ItemList.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Stability")), fx.Run(Function() m.ItemList.TopItem))
-        fx.Run(Sub() m.FileTree.SelectedNode = m.FileTree.Nodes(0))
+        fx.Run(Sub() m.GroupTree.SelectedNode = m.GroupTree.Nodes(0))
     End Sub
 
     <Fact>

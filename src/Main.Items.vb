@@ -492,7 +492,6 @@ Partial Public Class Main
         D1.Add("optimum.lang", "yes")
         D1.Add("reg_values", "HKEY_LOCAL_MACHINE\System\CurrentControlSet\services\Tcpip\Parameters|MaxConnectionsPerServer|0||DWORD")
         ItemOne.Tag = D1
-        ItemOne.Tag = D1
 
         ItemOne = ItemList.Items.Add(Nosa(GroupTree.Nodes(4).Name), 4)
         ItemOne.UseItemStyleForSubItems = False

@@ -68,12 +68,12 @@ Public Class About
         If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' Passes Main's own label as sender so Main's shared handler takes its branch.
-        Main.Something_Click(Main.lWinExt, New EventArgs)
+        Main.Labels_Click(Main.lWinExt, New EventArgs)
     End Sub
 
     Private Sub llDonate_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llDonate.LinkClicked
         If Not startPath Like "*Debug" Then On Error Resume Next
 
-        Main.Something_Click(Main.lDonate, New EventArgs)
+        Main.Labels_Click(Main.lDonate, New EventArgs)
     End Sub
 End Class

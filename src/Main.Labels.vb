@@ -11,7 +11,7 @@ Partial Public Class Main
 #Region "Insider"
 #End Region
 
-    Public Sub Something_Click(sender As Object, e As EventArgs) Handles lEFN.Click, lLogo.Click, lLang.Click, lCompLogo.Click, lFB.Click, lTwitter.Click, lMenu.Click, lNews.Click, lThemes.Click, lDonate.Click, lWinExt.Click
+    Public Sub Labels_Click(sender As Object, e As EventArgs) Handles lEFN.Click, lLogo.Click, lLang.Click, lCompLogo.Click, lFB.Click, lTwitter.Click, lMenu.Click, lNews.Click, lThemes.Click, lDonate.Click, lWinExt.Click
         ' Outside a start path ending in "Debug", errors in this handler are skipped silently;
         ' under such a path they surface.
         If Declarer.startPath Like "*Debug" = False Then On Error Resume Next

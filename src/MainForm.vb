@@ -123,7 +123,7 @@ Partial Public Class Main
                 End If
             Next
         End With
-        Dim isCheckd As Boolean
+        Dim isChecked As Boolean
         For Each fI As Object In cmsLangs.Items
             If TypeOf fI Is ToolStripMenuItem Then
                 tsmi = CType(fI, ToolStripMenuItem)
@@ -131,14 +131,14 @@ Partial Public Class Main
                 ' menu name. A new language needs both an Add line above and a pair here.
                 If My.Settings.lang = "en" AndAlso tsmi.Text = "English" OrElse My.Settings.lang = "fr" AndAlso tsmi.Text = "Français" OrElse My.Settings.lang = "ru" AndAlso tsmi.Text = "Русский" OrElse My.Settings.lang = "it" AndAlso tsmi.Text = "Italiano" OrElse My.Settings.lang = "pl" AndAlso tsmi.Text = "Polski" OrElse My.Settings.lang = "fi" AndAlso tsmi.Text = "Suomi" OrElse My.Settings.lang = "ko" AndAlso tsmi.Text = "한국어" OrElse My.Settings.lang = "tr" AndAlso tsmi.Text = "Türkçe" OrElse My.Settings.lang = "de" AndAlso tsmi.Text = "Deutsch" OrElse My.Settings.lang = "pt_br" AndAlso tsmi.Text = "Português (Brasil)" OrElse My.Settings.lang = "sc" AndAlso tsmi.Text = "简体中文" OrElse My.Settings.lang = "ar" AndAlso tsmi.Text = "العربية" OrElse My.Settings.lang = "sl" AndAlso tsmi.Text = "Slovenščina" OrElse My.Settings.lang = "tc" AndAlso tsmi.Text = "繁體中文" Then
                     tsmi.Checked = True
-                    isCheckd = True
+                    isChecked = True
                     Exit For
                 End If
             End If
         Next
         ' If the setting code matches no entry, English gets the check mark so one item is always
         ' marked.
-        If Not isCheckd Then
+        If Not isChecked Then
             For Each fI As Object In cmsLangs.Items
                 If TypeOf fI Is ToolStripMenuItem Then
                     tsmi = CType(fI, ToolStripMenuItem)

@@ -38,7 +38,7 @@ Public Class About
         If Not startPath Like "*Debug" Then On Error Resume Next
         Me.Text = Nosa("about") & "WinExt® System Optimizer" '/// Form Text
         lMember.Text = Nosa("twes")
-        lVer.Text = Nosa("version") & "1.0 " & "(" & Nosa("build") & "001" & ")"
+        lVer.Text = Nosa("version") & MAIN_VER & " (" & Nosa("build") & BUILD_VER & ")"
         lCopyright.Text = Nosa("copyright") & copyright & " ZaldaNor Software Limited. " & Nosa("rights")
         tt.SetToolTip(pbCompLogo, Nosa("comp_home"))
         tt.SetToolTip(pbProdLogo, Nosa("prod_home"))

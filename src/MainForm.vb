@@ -11,7 +11,7 @@ Partial Public Class Main
         If Not Declarer.startPath Like "*Debug" Then On Error Resume Next
 
 
-        lVer.Text = Services.Nosa("version") & "1.0 (" & Services.Nosa("build") & "001)"
+        lVer.Text = Services.Nosa("version") & MAIN_VER & " (" & Services.Nosa("build") & BUILD_VER & ")"
 
         Dim cms As ContextMenuStrip
         Dim tsmi As ToolStripMenuItem

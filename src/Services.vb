@@ -49,16 +49,15 @@ Module Services
             ' A reply of 3 to 9 characters is taken as a version string; anything else is reported
             ' as a connection failure.
             If uS.Length > 2 AndAlso uS.Length < 10 Then
-                ' Any reply other than "1.0" counts as a new version, because the strings are only
+                ' Any reply other than MAIN_VER counts as a new version, because the strings are only
                 ' compared for equality.
-                If uS <> "1.0" Then
+                If uS <> MAIN_VER Then
                     If bground Then
                         Main.lNews.Text = Nosa("new_ver") & "v" & uS
                         Main.lNews.Visible = True
                         Main.lNews.Tag = "ShowHis"
                     Else
-                        ' 65569 is OKCancel + Question + SetForeground; a result of 1 means OK.
-                        If MsgBox(Nosa("new_ver_found"), 65569, Nothing) = 1 Then
+                        If MsgBox(Nosa("new_ver_found"), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxSetForeground) = MsgBoxResult.Ok Then
                             Select Case My.Settings.lang
                                 Case "sc"
                                     OpenRes(My.Settings.u_updates_sc)
@@ -74,13 +73,13 @@ Module Services
                         End If
                     End If
                 Else
-                    If Not bground Then MsgBox(Nosa("no_new_ver"), 64, Nothing)
+                    If Not bground Then MsgBox(Nosa("no_new_ver"), MsgBoxStyle.Information)
                 End If
             Else
-                If Not bground Then MsgBox(errStr, 48, Nothing)
+                If Not bground Then MsgBox(errStr, MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
-            If Not bground Then MsgBox(errStr, 48, Nothing)
+            If Not bground Then MsgBox(errStr, MsgBoxStyle.Exclamation)
         Finally
             wc.Dispose()
         End Try

@@ -31,15 +31,6 @@ Partial Class Main
     Friend WithEvents lLang As System.Windows.Forms.Label
     Friend WithEvents cmsLangs As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents lCompLogo As System.Windows.Forms.Label
-    Friend WithEvents chTime As System.Windows.Forms.ColumnHeader
-    Friend WithEvents chAction As System.Windows.Forms.ColumnHeader
-    Friend WithEvents chResource As System.Windows.Forms.ColumnHeader
-    Friend WithEvents chNewName As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lFB As System.Windows.Forms.Label
     Friend WithEvents lTwitter As System.Windows.Forms.Label
     Friend WithEvents lMenu As System.Windows.Forms.Label
@@ -73,11 +64,6 @@ Partial Class Main
     Friend WithEvents pProgress As System.Windows.Forms.Panel
     Friend WithEvents lProgText As System.Windows.Forms.Label
     Friend WithEvents bAnalyse As System.Windows.Forms.Button
-    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lSum As System.Windows.Forms.Label
     Friend WithEvents MainSplit As System.Windows.Forms.SplitContainer
     Friend WithEvents bOptimize As System.Windows.Forms.Button
@@ -95,8 +81,6 @@ Partial Class Main
     Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents llExport As System.Windows.Forms.LinkLabel
     Friend WithEvents tsmiExport As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lDonate As System.Windows.Forms.Label
     Friend WithEvents lWinExt As System.Windows.Forms.Label
     Friend WithEvents GroupTree As System.Windows.Forms.TreeView

@@ -8,9 +8,6 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-#Region "Insider"
-#End Region
-
     Public Sub Labels_Click(sender As Object, e As EventArgs) Handles lEFN.Click, lLogo.Click, lLang.Click, lCompLogo.Click, lFB.Click, lTwitter.Click, lMenu.Click, lNews.Click, lThemes.Click, lDonate.Click, lWinExt.Click
         ' Outside a start path ending in "Debug", errors in this handler are skipped silently;
         ' under such a path they surface.

@@ -2,17 +2,6 @@ Imports System.IO
 Imports TSSFL.Utility
 
 Module Services
-#Region "Variables"
-    Dim _lvi As ListViewItem
-    Dim _rk As Microsoft.Win32.RegistryKey
-    Dim _regThings() As String
-    Dim _regSubThings() As String
-    Dim _tmp As String = String.Empty
-    Dim _dTag As Dictionary(Of String, String)
-    Dim _tmpNum As Long
-    Dim _counter As Integer
-    Dim _found As Boolean
-#End Region
     Function Nosa(ByVal entry As String) As String
         ' Errors are swallowed only when the start path does not end in "Debug", so the same
         ' faults raise in a Debug build and are skipped otherwise.

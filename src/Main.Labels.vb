@@ -84,7 +84,7 @@ Partial Public Class Main
                 End Select
             Case "lThemes"
                 ' The menu opens just under the label, at an offset equal to the label's height.
-                cmsThemes.Show(CType(lThemes, Control), 0, lThemes.Height)
+                cmsThemes.Show(lThemes, 0, lThemes.Height)
                 ' Clear every check first so that exactly one theme, or none for an unknown name,
                 ' is shown as current.
                 tsmiGray.Checked = False
@@ -105,13 +105,13 @@ Partial Public Class Main
                         tsmi139Mail.Checked = True
                 End Select
             Case "lLang"
-                cmsLangs.Show(CType(lLang, Control), 0, lLang.Height)
+                cmsLangs.Show(lLang, 0, lLang.Height)
             Case "lFB"
                 Services.OpenRes(My.Settings.u_facebook)
             Case "lTwitter"
                 Services.OpenRes(My.Settings.u_twitter)
             Case "lMenu"
-                cmsHelp.Show(CType(lMenu, Control), 0, lMenu.Height)
+                cmsHelp.Show(lMenu, 0, lMenu.Height)
         End Select
     End Sub
 

@@ -117,8 +117,8 @@ Module Services
                 _fileName = sD.FileName
                 Dim excelApp As Object
                 Dim row As Integer
-                Dim rowSeries As Integer
-                Dim fixed As Integer = Main.ItemList.Columns.Count - 1
+                Dim column As Integer
+                Dim lastColumn As Integer = Main.ItemList.Columns.Count - 1
 
                 Kill(_fileName)
                 ' If the file still exists after Kill, it could not be deleted, so output goes to
@@ -143,22 +143,22 @@ Module Services
                     ' Cells are set to text format so that values are not turned into numbers or
                     ' dates.
                     excelApp.Selection.NumberFormatLocal = "@"
-                    For rowSeries = 0 To fixed
-                        xSheet.Cells(1, rowSeries + 1) = Main.ItemList.Columns(rowSeries).Text.Trim
+                    For column = 0 To lastColumn
+                        xSheet.Cells(1, column + 1) = Main.ItemList.Columns(column).Text.Trim
                     Next
                     row = 2
                     For Each item As ListViewItem In Main.ItemList.Items
-                        For rowSeries = 0 To fixed
-                            xSheet.Cells(row, rowSeries + 1) = item.SubItems(rowSeries).Text
+                        For column = 0 To lastColumn
+                            xSheet.Cells(row, column + 1) = item.SubItems(column).Text
                         Next
                         row += 1
                     Next
                     With excelApp
                         .Cells.Font.Name = "Verdana"
                         .Cells.Font.Size = 12
-                        ' The last column letter comes from Chr(64 + count); e.g. 5 columns (fixed
-                        ' = 4) give "A:E".
-                        xSheet.Columns("A:" & Chr(64 + fixed + 1)).EntireColumn.AutoFit()
+                        ' The last column letter comes from Chr(64 + count); e.g. 5 columns
+                        ' (lastColumn = 4) give "A:E".
+                        xSheet.Columns("A:" & Chr(64 + lastColumn + 1)).EntireColumn.AutoFit()
                         ' Excel 12 or later saves as .xlsx, so "x" is appended; older versions
                         ' drop the last character to get .xls.
                         If CDec(excelApp.Version.ToString.Split(New Char() {"."})(0)) >= 12 Then
@@ -190,18 +190,18 @@ Module Services
                         If seps.ToLower = "{tab}" Then seps = vbTab
                     End If
                     Dim ts As String = String.Empty
-                    For row = 0 To fixed
+                    For column = 0 To lastColumn
                         ' Fields are quoted only when the separator is a comma, with their own quotes
                         ' doubled.
-                        ts &= IIf(seps = ",", Chr(34) & Main.ItemList.Columns(row).Text.Trim.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34), Main.ItemList.Columns(row).Text.Trim) & seps
+                        ts &= IIf(seps = ",", Chr(34) & Main.ItemList.Columns(column).Text.Trim.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34), Main.ItemList.Columns(column).Text.Trim) & seps
                     Next
                     ' Removes the trailing separator left by the loop.
                     ts = ts.Substring(0, ts.Length - seps.Length)
                     fs.WriteLine(ts)
                     For Each item As ListViewItem In Main.ItemList.Items
                         ts = String.Empty
-                        For rowSeries = 0 To fixed
-                            ts &= IIf(seps = ",", Chr(34) & item.SubItems(rowSeries).Text.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34), item.SubItems(rowSeries).Text) & seps
+                        For column = 0 To lastColumn
+                            ts &= IIf(seps = ",", Chr(34) & item.SubItems(column).Text.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34), item.SubItems(column).Text) & seps
                         Next
                         ts = ts.Substring(0, ts.Length - seps.Length)
                         fs.WriteLine(ts)
